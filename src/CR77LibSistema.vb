@@ -42,8 +42,6 @@ Module CR77LibSistema
     Public oLib As New CRLib80.CRLib
     Public oFAD As CRFad80.CRFad
 
-    Const ctErr As String = "HUMANUS"
-
     '******************************************************************************
     '*    Função        : CR_f77BuscaConfiguracao
     '*    Objetivo      : Lê do arquivo CtrPdr.ini, ao lado do programa, a seção da
@@ -74,7 +72,7 @@ Module CR77LibSistema
         Next
 
         If Not lAchou Then
-            Err.Raise(1003, "CR_f77BuscaConfiguracao", "Fonte de dados não configurada: " & HConexLoginAtivo.FonteDados, ctErr)
+            Err.Raise(1003, "CR_f77BuscaConfiguracao", "Fonte de dados não configurada: " & HConexLoginAtivo.FonteDados)
         End If
 
         HSIS.DiretorioRoot = IO.Path.GetFullPath(IO.Path.Combine(lPasta, HSIS.DiretorioRoot & "")).TrimEnd(IO.Path.DirectorySeparatorChar) & IO.Path.DirectorySeparatorChar
