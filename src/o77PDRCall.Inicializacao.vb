@@ -7,7 +7,7 @@ Partial Friend Class o77PDRCall
     ''' <summary>
     ''' Runs the engine on the station's row: reads the row, marks it running, hands the options to
     ''' the engine and sets the final status (finished; a stopped run stays pdr_Abortado). An error
-    ''' is written into the row, with an error status.
+    ''' is written into the row, with an error status. A station with no row runs nothing.
     ''' </summary>
     Public Sub CR_InicializaPDR()
         Dim lCnx As New ADODB.Connection
@@ -21,6 +21,8 @@ Partial Friend Class o77PDRCall
         oPDRCtr.BDClasse = mBDClasse
 
         oPDRItf = oPDRCtr.GetControle(mNroEstacao)
+        ' With no row for the station GetControle gives back an empty request: nothing is run.
+        If oPDRItf.NumeroEstacao <> mNroEstacao Then GoTo Finaliza
         oPDRCtr.SetStatus(mNroEstacao, PDRStatusEnum.pdr_Executando)
 
         oPDR = New CRProcessadorLDR

@@ -89,82 +89,86 @@ Class o77PDRControle
 
         mObj = New o77PDRInterface
 
-        With mObj
+        ' Without a row for the station the fields are not read, and mObj keeps the values it had
+        ' when it was created, as in GetStatus.
+        If Not mDset.EOF Then
+            With mObj
 
-            ' Prefixing "0" turns a null column into 0 and leaves a number unchanged once the
-            ' string is converted back, for example 12 gives "012", which converts to 12. Columns
-            ' read with "" & turn null into an empty string.
-            .NumeroEstacao = 0 & mDset.Fields("NumeroEstacao").Value
-            .Operacao = 0 & mDset.Fields("Operacao").Value
-            .Modo = 0 & mDset.Fields("Modo").Value
-            .Status.Codigo = 0 & mDset.Fields("Status").Value
-            .Status.ProgFase = "" & mDset.Fields("ProgFase").Value
-            .Status.ProgProcesso = "" & mDset.Fields("ProgProcesso").Value
-            .Status.ProgPercLocal = 0 & mDset.Fields("ProgPercLocal").Value
-            .Status.ProgPercGlobal = 0 & mDset.Fields("ProgPercGlobal").Value
-            ' A null ErroCodigo is read as 0 through an explicit IsDBNull test.
-            If IsDBNull(mDset.Fields("ErroCodigo").Value) Then
-                .Status.ErroCodigo = 0
-            Else
-                .Status.ErroCodigo = mDset.Fields("ErroCodigo").Value
-            End If
-            .Status.ErroMensagem = "" & mDset.Fields("ErroMensagem").Value
-            .Status.ErroOndeOcorreu = "" & mDset.Fields("ErroOndeOcorreu").Value
-            .Status.ErroTipo = 0 & mDset.Fields("ErroTipo").Value
-            .Competencia = 0 & mDset.Fields("Competencia").Value
-            .CodFolha = "" & mDset.Fields("CodFolha").Value
-            .CaracFolha = 0 & mDset.Fields("CaracFolha").Value
-            .DataInicioVigencia = "" & mDset.Fields("DataInicioVigencia").Value
-            .CodCustomizacao = "" & mDset.Fields("CodCustomizacao").Value
+                ' Prefixing "0" turns a null column into 0 and leaves a number unchanged once the
+                ' string is converted back, for example 12 gives "012", which converts to 12. Columns
+                ' read with "" & turn null into an empty string.
+                .NumeroEstacao = 0 & mDset.Fields("NumeroEstacao").Value
+                .Operacao = 0 & mDset.Fields("Operacao").Value
+                .Modo = 0 & mDset.Fields("Modo").Value
+                .Status.Codigo = 0 & mDset.Fields("Status").Value
+                .Status.ProgFase = "" & mDset.Fields("ProgFase").Value
+                .Status.ProgProcesso = "" & mDset.Fields("ProgProcesso").Value
+                .Status.ProgPercLocal = 0 & mDset.Fields("ProgPercLocal").Value
+                .Status.ProgPercGlobal = 0 & mDset.Fields("ProgPercGlobal").Value
+                ' A null ErroCodigo is read as 0 through an explicit IsDBNull test.
+                If IsDBNull(mDset.Fields("ErroCodigo").Value) Then
+                    .Status.ErroCodigo = 0
+                Else
+                    .Status.ErroCodigo = mDset.Fields("ErroCodigo").Value
+                End If
+                .Status.ErroMensagem = "" & mDset.Fields("ErroMensagem").Value
+                .Status.ErroOndeOcorreu = "" & mDset.Fields("ErroOndeOcorreu").Value
+                .Status.ErroTipo = 0 & mDset.Fields("ErroTipo").Value
+                .Competencia = 0 & mDset.Fields("Competencia").Value
+                .CodFolha = "" & mDset.Fields("CodFolha").Value
+                .CaracFolha = 0 & mDset.Fields("CaracFolha").Value
+                .DataInicioVigencia = "" & mDset.Fields("DataInicioVigencia").Value
+                .CodCustomizacao = "" & mDset.Fields("CodCustomizacao").Value
 
-            If IsDBNull(mDset.Fields("DesprezaMovOriginal").Value) Then
-                .DesprezaMovOriginal = 0
-            Else
-                .DesprezaMovOriginal = mDset.Fields("DesprezaMovOriginal").Value
-            End If
-            If IsDBNull(mDset.Fields("DeduzPAQFeriasPerdido").Value) Then
-                .DeduzPAQFeriasPerdido = 0
-            Else
-                .DeduzPAQFeriasPerdido = mDset.Fields("DeduzPAQFeriasPerdido").Value
-            End If
-            If IsDBNull(mDset.Fields("PermiteRescApropCalc").Value) Then
-                .PermiteRescApropCalc = 0
-            Else
-                .PermiteRescApropCalc = mDset.Fields("PermiteRescApropCalc").Value
-            End If
-            .Monitoracao = mDset.Fields("Monitoracao").Value
+                If IsDBNull(mDset.Fields("DesprezaMovOriginal").Value) Then
+                    .DesprezaMovOriginal = 0
+                Else
+                    .DesprezaMovOriginal = mDset.Fields("DesprezaMovOriginal").Value
+                End If
+                If IsDBNull(mDset.Fields("DeduzPAQFeriasPerdido").Value) Then
+                    .DeduzPAQFeriasPerdido = 0
+                Else
+                    .DeduzPAQFeriasPerdido = mDset.Fields("DeduzPAQFeriasPerdido").Value
+                End If
+                If IsDBNull(mDset.Fields("PermiteRescApropCalc").Value) Then
+                    .PermiteRescApropCalc = 0
+                Else
+                    .PermiteRescApropCalc = mDset.Fields("PermiteRescApropCalc").Value
+                End If
+                .Monitoracao = mDset.Fields("Monitoracao").Value
 
-            .CodAgrupamMatricula = "" & mDset.Fields("CodAgrupamMatricula").Value
-            If IsDBNull(mDset.Fields("NumeroFilial").Value) Then
-                .NumeroFilial = 0
-            Else
-                .NumeroFilial = mDset.Fields("NumeroFilial").Value
-            End If
-            .SelCodCargo = "" & mDset.Fields("SelCodCargo").Value
-            .SelCodLotacao = "" & mDset.Fields("SelCodLotacao").Value
-            .SelCodGPS = 0 & mDset.Fields("SelCodGPS").Value
-            .SelCodSindicato = "" & mDset.Fields("SelCodSindicato").Value
-            .SelTipoCalculo = 0 & mDset.Fields("SelTipoCalculo").Value
-            .SelDataInicioIntervalo = "" & mDset.Fields("SelDataInicioIntervalo").Value
-            .SelDataFimIntervalo = "" & mDset.Fields("SelDataFimIntervalo").Value
-            .SelFeriasColetivas = mDset.Fields("SelFeriasColetivas").Value
-            .SelFerColTemAbono = mDset.Fields("SelFerColTemAbono").Value
-            .SelFerColTem13Salario = mDset.Fields("SelFerColTem13Salario").Value
-            .SelIDRescColetiva = "" & mDset.Fields("SelIDRescColetiva").Value
-            .DataProcessamento = "" & mDset.Fields("DataProcessamento").Value
-            .SelMatriculaInicial = 0 & mDset.Fields("SelMatriculaInicial").Value
-            .SelMatriculaFinal = 0 & mDset.Fields("SelMatriculaFinal").Value
-            .SelCodEmpresa = "" & mDset.Fields("SelCodEmpresa").Value
-            .SelMatriculas = ""
-            ' SelMatriculas is read only when the table has the split columns, otherwise it stays
-            ' empty. Joining 01 then 02 undoes the 250-character split made in SetControle.
-            If f77ExisteColunaTabela("REM_CONTROLE_CALCULO", "SelMatriculas01") Then
-                ' The leading "" turns null parts into empty text so the join does not fail on a
-                ' missing second half.
-                .SelMatriculas = "" & mDset.Fields("SelMatriculas01").Value & mDset.Fields("SelMatriculas02").Value
-            End If
+                .CodAgrupamMatricula = "" & mDset.Fields("CodAgrupamMatricula").Value
+                If IsDBNull(mDset.Fields("NumeroFilial").Value) Then
+                    .NumeroFilial = 0
+                Else
+                    .NumeroFilial = mDset.Fields("NumeroFilial").Value
+                End If
+                .SelCodCargo = "" & mDset.Fields("SelCodCargo").Value
+                .SelCodLotacao = "" & mDset.Fields("SelCodLotacao").Value
+                .SelCodGPS = 0 & mDset.Fields("SelCodGPS").Value
+                .SelCodSindicato = "" & mDset.Fields("SelCodSindicato").Value
+                .SelTipoCalculo = 0 & mDset.Fields("SelTipoCalculo").Value
+                .SelDataInicioIntervalo = "" & mDset.Fields("SelDataInicioIntervalo").Value
+                .SelDataFimIntervalo = "" & mDset.Fields("SelDataFimIntervalo").Value
+                .SelFeriasColetivas = mDset.Fields("SelFeriasColetivas").Value
+                .SelFerColTemAbono = mDset.Fields("SelFerColTemAbono").Value
+                .SelFerColTem13Salario = mDset.Fields("SelFerColTem13Salario").Value
+                .SelIDRescColetiva = "" & mDset.Fields("SelIDRescColetiva").Value
+                .DataProcessamento = "" & mDset.Fields("DataProcessamento").Value
+                .SelMatriculaInicial = 0 & mDset.Fields("SelMatriculaInicial").Value
+                .SelMatriculaFinal = 0 & mDset.Fields("SelMatriculaFinal").Value
+                .SelCodEmpresa = "" & mDset.Fields("SelCodEmpresa").Value
+                .SelMatriculas = ""
+                ' SelMatriculas is read only when the table has the split columns, otherwise it stays
+                ' empty. Joining 01 then 02 undoes the 250-character split made in SetControle.
+                If f77ExisteColunaTabela("REM_CONTROLE_CALCULO", "SelMatriculas01") Then
+                    ' The leading "" turns null parts into empty text so the join does not fail on a
+                    ' missing second half.
+                    .SelMatriculas = "" & mDset.Fields("SelMatriculas01").Value & mDset.Fields("SelMatriculas02").Value
+                End If
 
-        End With
+            End With
+        End If
         mDset.Close()
         mDset = Nothing
 

@@ -57,7 +57,7 @@ Public Class CalculoTests
     End Sub
 
     <Fact>
-    Public Sub Erro_SemLinhaOuDuranteOCalculo_TerminaSemTravar()
+    Public Sub SemLinhaOuComErroNoCalculo_TerminaSemTravar()
         Executa("DELETE FROM REM_CONTROLE_CALCULO WHERE NumeroEstacao = 12")
         Roda()
         Assert.Equal(0L, Le(HSIS.BDCnxString, "SELECT count(*) FROM REM_CONTROLE_CALCULO WHERE NumeroEstacao = 12"))

@@ -58,6 +58,7 @@ Public Class ControleTests
         lStatus = NovoControle().GetStatus(99)
         Assert.Equal({0, 0, 0, 0, 0}, {lStatus.Codigo, lStatus.ProgPercLocal, lStatus.ProgPercGlobal, lStatus.ErroCodigo, lStatus.ErroTipo})
         Assert.Equal({"", "", "", ""}, {lStatus.ProgFase, lStatus.ProgProcesso, lStatus.ErroMensagem, lStatus.ErroOndeOcorreu})
+        Assert.Equal(0S, NovoControle().GetControle(99).NumeroEstacao)
     End Sub
 
     <Fact>
