@@ -34,7 +34,6 @@ Class o77PDRControle
             BDConexao = mCnx
         End Get
         Set(ByVal Value As ADODB.Connection)
-            mCnx = New ADODB.Connection
             mCnx = Value
         End Set
     End Property
@@ -58,7 +57,6 @@ Class o77PDRControle
     Public Function GetControle(ByVal pNroEstacao As Short) As o77PDRInterface
 
         Dim mscSQL As String = ""
-        Dim lSQLx As CRSql80.CRSql
         Dim mObj As o77PDRInterface
 
         If mCnx Is Nothing Then
@@ -70,8 +68,6 @@ Class o77PDRControle
             Err.Raise(1020, "o77PDRControle:GetControle", vbNullString, ctErr, Nothing)
         End If
 
-        mDset = Nothing
-        mDset = New ADODB.Recordset
         Err.Clear()
 
         mscSQL = "SELECT * FROM REM_CONTROLE_CALCULO"
@@ -79,13 +75,11 @@ Class o77PDRControle
         ' text, # before decimals and @ before dates.
         mscSQL = mscSQL & " WHERE NumeroEstacao = %" & pNroEstacao
 
-        lSQLx = oSQL
-        If lSQLx.CR_Traduz(mscSQL, False) Then
-            mDset = mCnx.Execute(M_sRdUnc & lSQLx.CR_SQLGerado, , 0)
+        If oSQL.CR_Traduz(mscSQL, False) Then
+            mDset = mCnx.Execute(M_sRdUnc & oSQL.CR_SQLGerado, , 0)
         Else
-            Err.Raise(1019, "o77PDRControle:GetControle", lSQLx.CR_MsgErro & vbNewLine & lSQLx.CR_SQLGerado, ctErr, Nothing)
+            Err.Raise(1019, "o77PDRControle:GetControle", oSQL.CR_MsgErro & vbNewLine & oSQL.CR_SQLGerado, ctErr, Nothing)
         End If
-        lSQLx = Nothing
 
         mObj = New o77PDRInterface
 
@@ -181,7 +175,7 @@ Class o77PDRControle
     '----------------------------------------------------------------------------------
     Public Sub SetControle(ByVal pObjeto As o77PDRInterface)
 
-        Dim mscSQL As String = "", lSQLx As CRSql80.CRSql
+        Dim mscSQL As String = ""
 
         If mCnx Is Nothing Then
             Err.Raise(1002, "o77PDRControle:SetControle", vbNullString, ctErr, Nothing)
@@ -199,13 +193,11 @@ Class o77PDRControle
             mscSQL = "DELETE FROM REM_CONTROLE_CALCULO"
             mscSQL = mscSQL & " WHERE NumeroEstacao = %" & .NumeroEstacao
 
-            lSQLx = oSQL
-            If lSQLx.CR_Traduz(mscSQL, False) Then
-                mCnx.Execute(M_sRdUnc & lSQLx.CR_SQLGerado)
+            If oSQL.CR_Traduz(mscSQL, False) Then
+                mCnx.Execute(M_sRdUnc & oSQL.CR_SQLGerado)
             Else
-                Err.Raise(1019, "o77PDRControle:SetControle", lSQLx.CR_MsgErro & vbNewLine & lSQLx.CR_SQLGerado, ctErr, Nothing)
+                Err.Raise(1019, "o77PDRControle:SetControle", oSQL.CR_MsgErro & vbNewLine & oSQL.CR_SQLGerado, ctErr, Nothing)
             End If
-            lSQLx = Nothing
 
             ' The column list and the VALUES list are matched by position. Add or move a column in
             ' both places in the same order.
@@ -325,14 +317,11 @@ Class o77PDRControle
 
         End With
 
-        lSQLx = oSQL
-        If lSQLx.CR_Traduz(mscSQL, False) Then
-            mCnx.Execute(M_sRdUnc & lSQLx.CR_SQLGerado)
+        If oSQL.CR_Traduz(mscSQL, False) Then
+            mCnx.Execute(M_sRdUnc & oSQL.CR_SQLGerado)
         Else
-            Err.Raise(1019, "o77PDRControle:SetControle", lSQLx.CR_MsgErro & vbNewLine & lSQLx.CR_SQLGerado, ctErr, Nothing)
+            Err.Raise(1019, "o77PDRControle:SetControle", oSQL.CR_MsgErro & vbNewLine & oSQL.CR_SQLGerado, ctErr, Nothing)
         End If
-
-        lSQLx = Nothing
 
     End Sub
 
@@ -341,7 +330,7 @@ Class o77PDRControle
     '----------------------------------------------------------------------------------
     Public Sub SetStatus(ByVal pNroEstacao As Short, ByVal pStatus As Short)
 
-        Dim mscSQL As String = "", lSqlX As CRSql80.CRSql
+        Dim mscSQL As String = ""
 
         If mCnx Is Nothing Then
             Err.Raise(1002, "o77PDRControle:SetStatus", vbNullString, ctErr, Nothing)
@@ -357,13 +346,11 @@ Class o77PDRControle
         mscSQL = mscSQL & " SET Status = %" & pStatus
         mscSQL = mscSQL & " WHERE NumeroEstacao = %" & pNroEstacao
 
-        lSqlX = oSQL
-        If lSqlX.CR_Traduz(mscSQL, False) Then
-            mCnx.Execute(M_sRdUnc & lSqlX.CR_SQLGerado)
+        If oSQL.CR_Traduz(mscSQL, False) Then
+            mCnx.Execute(M_sRdUnc & oSQL.CR_SQLGerado)
         Else
-            Err.Raise(1019, "o77PDRControle:SetStatus", lSqlX.CR_MsgErro & vbNewLine & lSqlX.CR_SQLGerado, ctErr, Nothing)
+            Err.Raise(1019, "o77PDRControle:SetStatus", oSQL.CR_MsgErro & vbNewLine & oSQL.CR_SQLGerado, ctErr, Nothing)
         End If
-        lSqlX = Nothing
 
     End Sub
 
@@ -383,7 +370,6 @@ Class o77PDRControle
         Dim lfErroMensagem As ADODB.Field
         Dim lfErroOndeOcorreu As ADODB.Field
         Dim lfErroTipo As ADODB.Field
-        Dim lSqlX As CRSql80.CRSql
 
         If mCnx Is Nothing Then
             Err.Raise(1002, "o77PDRControle:GetStatus", vbNullString, ctErr, Nothing)
@@ -392,20 +378,16 @@ Class o77PDRControle
             Err.Raise(1020, "o77PDRControle:GetStatus", vbNullString, ctErr, Nothing)
         End If
 
-        mDset = Nothing
-        mDset = New ADODB.Recordset
         Err.Clear()
 
         mscSQL = "SELECT Status, ProgFase, ProgProcesso, ProgPercLocal, ProgPercGlobal, ErroCodigo, ErroMensagem, ErroOndeOcorreu, ErroTipo FROM REM_CONTROLE_CALCULO"
         mscSQL = mscSQL & " WHERE NumeroEstacao = %" & pNroEstacao
 
-        lSqlX = oSQL
-        If lSqlX.CR_Traduz(mscSQL, False) Then
-            mDset = mCnx.Execute(M_sRdUnc & lSqlX.CR_SQLGerado, , 0)
+        If oSQL.CR_Traduz(mscSQL, False) Then
+            mDset = mCnx.Execute(M_sRdUnc & oSQL.CR_SQLGerado, , 0)
         Else
-            Err.Raise(1019, "o77PDRControle:GetStatus", lSqlX.CR_MsgErro & vbNewLine & lSqlX.CR_SQLGerado, ctErr, Nothing)
+            Err.Raise(1019, "o77PDRControle:GetStatus", oSQL.CR_MsgErro & vbNewLine & oSQL.CR_SQLGerado, ctErr, Nothing)
         End If
-        lSqlX = Nothing
 
         ' These indexes follow the column order of the SELECT above. Reordering that list changes
         ' what each field holds.
@@ -452,7 +434,6 @@ Class o77PDRControle
     Public Sub SetProgresso(ByVal pNroEstacao As Short, ByVal pFase As String, ByVal pProc As String, ByVal pPerc As Short, ByVal pPercGbl As Short)
 
         Dim mscSQL As String = ""
-        Dim lSqlX As CRSql80.CRSql
 
         If mCnx Is Nothing Then
             Err.Raise(1002, "o77PDRControle:SetProgresso", vbNullString, ctErr, Nothing)
@@ -470,14 +451,11 @@ Class o77PDRControle
         mscSQL = mscSQL & ",ProgPercGlobal = %" & pPercGbl
         mscSQL = mscSQL & " WHERE NumeroEstacao = %" & pNroEstacao
 
-        lSqlX = oSQL
-        If lSqlX.CR_Traduz(mscSQL, False) Then
-            mCnx.Execute(M_sRdUnc & lSqlX.CR_SQLGerado)
+        If oSQL.CR_Traduz(mscSQL, False) Then
+            mCnx.Execute(M_sRdUnc & oSQL.CR_SQLGerado)
         Else
-            Err.Raise(1019, "o77PDRControle:SetProgresso", lSqlX.CR_MsgErro & vbNewLine & lSqlX.CR_SQLGerado, ctErr, Nothing)
+            Err.Raise(1019, "o77PDRControle:SetProgresso", oSQL.CR_MsgErro & vbNewLine & oSQL.CR_SQLGerado, ctErr, Nothing)
         End If
-
-        lSqlX = Nothing
 
     End Sub
 
