@@ -91,7 +91,7 @@ Partial Friend Class o77PDRCall
             .CR_sSelMatriculas = oPDRItf.SelMatriculas & ""
 
             '=== EXECUCAO DO CALCULO ================================================================
-            .CR_iMonitoracao = CBool(If(oPDRItf.Monitoracao = 0, 0, -1))
+            .CR_iMonitoracao = oPDRItf.Monitoracao <> 0
 
             '---------------------------------------------------------
             '=== ATRIBUIÇÃO DA PROPRIEDADE Empresa
