@@ -85,7 +85,7 @@ Module CR77LibSistema
         Return True
 
 TrataErro:
-        oErr.CR_ExibeErros(Err.Number, Err.Description, 16, "CR_f77BuscaConfiguracao", 1)
+        oErr.CR_ExibeErros(Err.Number, Err.Description, vbCritical, "CR_f77BuscaConfiguracao", 1)
         Return False
     End Function
 
@@ -102,7 +102,7 @@ TrataErro:
         Return True
 
 TrataErro:
-        oErr.CR_ExibeErros(Err.Number, Err.Description, 16, "CR_f77AbreConexao", 1)
+        oErr.CR_ExibeErros(Err.Number, Err.Description, vbCritical, "CR_f77AbreConexao", 1)
         Return False
     End Function
 
@@ -113,7 +113,7 @@ TrataErro:
     '******************************************************************************
     Public Function CR_f77Login(ByVal pDesativarSeguranca As Boolean, ByVal pNaoPermitirSuper As Boolean, ByVal pSenhaSuper As String) As Boolean
         If Trim(HConexLoginAtivo.UserID & "") = "" Then
-            oErr.CR_ExibeErros(1004, "Usuário não informado.", 16, "CR_f77Login", 1)
+            oErr.CR_ExibeErros(1004, "Usuário não informado.", vbCritical, "CR_f77Login", 1)
             Return False
         End If
         Return True
@@ -145,7 +145,7 @@ TrataErro:
         Return True
 
 TrataErro:
-        oErr.CR_ExibeErros(Err.Number, Err.Description, 16, "CR_f77BootUp", 1)
+        oErr.CR_ExibeErros(Err.Number, Err.Description, vbCritical, "CR_f77BootUp", 1)
         Return False
     End Function
 

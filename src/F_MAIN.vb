@@ -78,7 +78,7 @@ Module F_MAIN
         WSDbg = InStr(WCommand, "CTR")
         ' The whole command line must contain CTR; only an attached debugger skips this check.
         If WSDbg = 0 And Not Debugger.IsAttached Then
-            oErr.CR_ExibeErros(18, "", 16, "Main", 1)
+            oErr.CR_ExibeErros(18, "", vbCritical, "Main", 1)
             Exit Sub
         End If
 

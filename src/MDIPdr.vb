@@ -29,7 +29,7 @@ Friend Class MDIPdr
         Exit Sub
 
 TrataErro:
-        oErr.CR_ExibeErros(Err.Number, Err.Description, 16, "Carga da MDI", 0)
+        oErr.CR_ExibeErros(Err.Number, Err.Description, vbCritical, "Carga da MDI", 0)
         fErroCargaMDI = True
         VBLibrary.VB6Methods.Unload6(Me)
         
