@@ -82,7 +82,7 @@ Friend Module Apoio
     Public Function NumeroDoErro(ByVal pAcao As Action) As Integer
         Try
             pAcao()
-        Catch ex As Exception
+        Catch
             Return Err.Number
         End Try
         Return 0
