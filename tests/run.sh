@@ -4,5 +4,7 @@
 set -eu
 cd "$(dirname "$0")"
 dotnet build CtrPdr.Tests.vbproj
+# The first form the tests open needs the display: wait until it answers.
+for i in $(seq 60); do xdotool getdisplaygeometry >/dev/null 2>&1 && break; sleep 0.5; done
 cd bin/Debug/net48
 mono xunit.console.exe CtrPdr.Tests.dll -parallel none -noappdomain "$@"
